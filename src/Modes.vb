@@ -401,13 +401,16 @@ Public Class Modes
         IsMapComplete = ModeCheck(bmp, "MapComplete")
         IsServerError = ModeCheck(bmp, "ServerError")
         IsSomethingWentWrong = ModeCheck(bmp, "Something Went Wrong")
+        bmp.Dispose()
     End Sub
 
     Public Shared Function ModeCheck(bmpImage As Bitmap, modeName As String) As Boolean
         Dim area = Modes.Mode(modeName)
-        Dim cloneImage = bmpImage.Clone(New Rectangle(area.X, area.Y, area.Width, area.Height), bmpImage.PixelFormat)
-        Dim buf = Modes.Binary(modeName)
-        Return WindowCapture.CheckBitmap(cloneImage, buf, area.Diff)
+        If area.Width = 0 Then Return False
+        Using cloneImage = bmpImage.Clone(New Rectangle(area.X, area.Y, area.Width, area.Height), bmpImage.PixelFormat)
+            Dim buf = Modes.Binary(modeName)
+            Return WindowCapture.CheckBitmap(cloneImage, buf, area.Diff)
+        End Using
     End Function
 
     Public Shared ReadOnly Property JSON As String

@@ -35,6 +35,8 @@ Public Class ModesTests
         Assert.True(Modes.IsTool)
         Assert.False(Modes.IsMapComplete)
         Assert.False(Modes.IsServerError)
+        SetModeOn(Picture(700, "Main1"))
+        Assert.Equal("none", Modes.Mode)
     End Sub
 
     <Fact>
